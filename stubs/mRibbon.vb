@@ -1,5 +1,6 @@
 ' Stand-in for the mRibbon ribbon control library, which can't be had here. It holds only the
 ' members that the program's forms call, written from those calls.
+Imports System.Collections
 Imports System.Drawing.Drawing2D
 
 Namespace mRibbon
@@ -28,9 +29,72 @@ Namespace mRibbon
         ''' </summary>
         Public Shared Property Color As Color = SystemColors.Control
 
+        ''' <summary>
+        ''' 1 while ControlRemoved runs for a page that has already left the pages.
+        ''' </summary>
+        Private removing As Integer
+        Private holdRemoved As Boolean
+
         Public Sub New()
             DrawMode = TabDrawMode.OwnerDrawFixed
         End Sub
+
+        ''' <summary>
+        ''' The number of pages. As on Windows, a page being removed still counts while ControlRemoved runs.
+        ''' </summary>
+        Public Shadows ReadOnly Property TabCount As Integer
+            Get
+                Return MyBase.TabCount + removing
+            End Get
+        End Property
+
+        Protected Overrides Function CreateControlsInstance() As Control.ControlCollection
+            Return New PageCollection(Me)
+        End Function
+
+        Protected Overrides Sub OnControlRemoved(ByVal e As ControlEventArgs)
+            If Not holdRemoved Then MyBase.OnControlRemoved(e)
+        End Sub
+
+        ''' <summary>
+        ''' The pages. It raises ControlRemoved once the tab control has settled its selection, so
+        ''' that the handlers can select another page, as they can on Windows.
+        ''' </summary>
+        Private Class PageCollection
+            Inherits TabControl.ControlCollection
+
+            Private ReadOnly ribbon As RibbonControl
+
+            Public Sub New(ByVal owner As RibbonControl)
+                MyBase.New(owner)
+                ribbon = owner
+            End Sub
+
+            ''' <summary>
+            ''' Enumerates a copy, as TabPages does on Windows, so pages can close during a For Each.
+            ''' </summary>
+            Public Overrides Function GetEnumerator() As IEnumerator
+                Dim pages(Count - 1) As Control
+                CopyTo(pages, 0)
+                Return pages.GetEnumerator()
+            End Function
+
+            Public Overrides Sub Remove(ByVal value As Control)
+                If Not Contains(value) Then Return
+                ribbon.holdRemoved = True
+                Try
+                    MyBase.Remove(value)
+                Finally
+                    ribbon.holdRemoved = False
+                End Try
+                ribbon.removing = 1
+                Try
+                    ribbon.OnControlRemoved(New ControlEventArgs(value))
+                Finally
+                    ribbon.removing = 0
+                End Try
+            End Sub
+        End Class
 
         ''' <summary>
         ''' The page colour, the group colour and the text and border colour of the current scheme.

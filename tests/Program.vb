@@ -47,7 +47,7 @@ Friend Module Program
     ''' Answers the next window that opens (a modal dialog or a message box) once it shows.
     ''' </summary>
     Sub WhenShown(ByVal reply As Action(Of Form))
-        Dim known As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim known As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
         Dim poll As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler poll.Tick,
             Sub()
@@ -58,6 +58,37 @@ Friend Module Program
             End Sub
         poll.Start()
     End Sub
+
+    ''' <summary>
+    ''' Clicks a ribbon item as the mouse does: its Click event, which a PictureBox has no PerformClick for.
+    ''' </summary>
+    Sub Click(ByVal item As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Types a path into the next file dialog and accepts it.
+    ''' </summary>
+    Sub ChooseFile(ByVal fileName As String)
+        WhenShown(Sub(dialog)
+                      dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                      CType(dialog.AcceptButton, Button).PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A new empty folder for the files of one test.
+    ''' </summary>
+    Function NewFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+
+    ''' <summary>
+    ''' The text of a message box that Mono shows.
+    ''' </summary>
+    Function MessageText(ByVal box As Form) As String
+        Return box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+    End Function
 
     ''' <summary>
     ''' The editor of the selected document page.

@@ -16,7 +16,7 @@ Public Class StartTests
 
     <Fact>
     Sub Start_OpensTheFilesOfTheCommandLine()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim folder As String = NewFolder()
         Dim txt As String = Path.Combine(folder, "notes.txt")
         Dim rtf As String = Path.Combine(folder, "letter.rtf")
         File.WriteAllText(txt, "first line" & vbLf & "second line")
