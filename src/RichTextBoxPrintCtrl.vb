@@ -14,10 +14,14 @@ Public Class RichTextBoxPrintCtrl
     Public Function Print(ByVal charFrom As Integer, ByVal charTo As Integer, ByVal e As PrintPageEventArgs) As Integer
         Dim rest As String = Me.Text.Substring(charFrom, charTo - charFrom)
         Dim fitted, lines As Integer
+        ' Measures and draws in points (the margins are in hundredths of an inch): Mono's printer
+        ' graphics draws text larger than it measures it in its default unit, but not in points.
+        Dim margins As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        e.Graphics.PageUnit = GraphicsUnit.Point
         Using format As New StringFormat(StringFormatFlags.LineLimit)
             format.Trimming = StringTrimming.Word
-            e.Graphics.MeasureString(rest, Me.Font, e.MarginBounds.Size, format, fitted, lines)
-            e.Graphics.DrawString(rest.Substring(0, fitted), Me.Font, Brushes.Black, e.MarginBounds, format)
+            e.Graphics.MeasureString(rest, Me.Font, margins.Size, format, fitted, lines)
+            e.Graphics.DrawString(rest.Substring(0, fitted), Me.Font, Brushes.Black, margins, format)
         End Using
         Return charFrom + fitted
     End Function

@@ -68,6 +68,7 @@ Public Class FormatTests
     <Fact>
     Sub Paragraph_AlignmentAndClear()
         RunNotepad(Sub(main)
+                       main.Ribbon_Options.SelectedTab = main.TabPage2
                        Dim rtb As RichTextBox = Editor(main)
                        rtb.Text = "a paragraph"
                        For Each pair In {Tuple.Create(main.btn_centre, HorizontalAlignment.Center), Tuple.Create(main.btn_aligndroite, HorizontalAlignment.Right),

@@ -1,0 +1,72 @@
+Imports System.Drawing.Printing
+Imports System.Threading
+
+Public Class PrintTests
+
+    ReadOnly PdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>
+    ''' Runs a command of poppler-utils on a PDF and returns what it printed.
+    ''' </summary>
+    Private Function Poppler(ByVal command As String, ByVal arguments As String) As String
+        Using run As Process = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = run.StandardOutput.ReadToEnd()
+            run.WaitForExit()
+            Return output
+        End Using
+    End Function
+
+    <Fact>
+    Sub Print_ALongDocumentOnThreePages()
+        Dim lines As String() = Enumerable.Range(1, 150).Select(Function(i) "line" & i & " of the long document").ToArray()
+        Dim before As String() = If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder, "*.pdf"), {})
+        RunNotepad(Sub(main)
+                       main.Ribbon_Options.SelectedTab = main.TabPage3
+                       Editor(main).Text = String.Join(vbLf, lines)
+                       WhenShown(Sub(dialog) CType(dialog.AcceptButton, Button).PerformClick())
+                       main.btn_imprimer.PerformClick()
+                   End Sub)
+        Dim pdf As String = Nothing
+        For wait As Integer = 1 To 60
+            pdf = If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder, "*.pdf").Except(before).FirstOrDefault(), Nothing)
+            If pdf IsNot Nothing Then Exit For
+            Thread.Sleep(500)
+        Next
+        Assert.NotNull(pdf)
+        Thread.Sleep(500)
+        Assert.Matches("Pages:\s+3\s", Poppler("pdfinfo", """" & pdf & """"))
+        Dim printed As String() = Poppler("pdftotext", """" & pdf & """ -").Split({vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal(lines, printed)
+    End Sub
+
+    <Fact>
+    Sub Print_AnEmptyDocumentOnOnePage()
+        RunNotepad(Sub(main)
+                       Dim preview As New PreviewPrintController
+                       main.PrintDocument1.PrintController = preview
+                       main.PrintDocument1.Print()
+                       Assert.Single(preview.GetPreviewPageInfo())
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Sub PageSetupAndPreview_ShowTheirDialogs()
+        RunNotepad(Sub(main)
+                       main.Ribbon_Options.SelectedTab = main.TabPage3
+                       Dim shown As New List(Of Form)
+                       WhenShown(Sub(dialog)
+                                     shown.Add(dialog)
+                                     CType(dialog.AcceptButton, Button).PerformClick()
+                                 End Sub)
+                       main.btn_miseenpage.PerformClick()
+                       WhenShown(Sub(dialog)
+                                     shown.Add(dialog)
+                                     dialog.Close()
+                                 End Sub)
+                       main.btn_aperçu.PerformClick()
+                       Assert.Equal("Page Setup", shown(0).Text)
+                       Assert.Same(main.PrintPreviewDialog1, shown(1))
+                   End Sub)
+    End Sub
+
+End Class
