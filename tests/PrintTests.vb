@@ -26,15 +26,15 @@ Public Class PrintTests
                        WhenShown(Sub(dialog) CType(dialog.AcceptButton, Button).PerformClick())
                        main.btn_imprimer.PerformClick()
                    End Sub)
-        Dim pdf As String = Nothing
+        ' The PDF printer writes the file a moment after the job ends.
+        Dim pdf As String = Nothing, info As String = ""
         For wait As Integer = 1 To 60
             pdf = If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder, "*.pdf").Except(before).FirstOrDefault(), Nothing)
-            If pdf IsNot Nothing Then Exit For
+            If pdf IsNot Nothing Then info = Poppler("pdfinfo", """" & pdf & """")
+            If info.Contains("Pages:") Then Exit For
             Thread.Sleep(500)
         Next
-        Assert.NotNull(pdf)
-        Thread.Sleep(500)
-        Assert.Matches("Pages:\s+3\s", Poppler("pdfinfo", """" & pdf & """"))
+        Assert.Matches("Pages:\s+3\s", info)
         Dim printed As String() = Poppler("pdftotext", """" & pdf & """ -").Split({vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(lines, printed)
     End Sub
