@@ -99,7 +99,8 @@ Public Class LineNumbers_For_RichTextBox
     Private Sub Update_Strip()
         If zParent Is Nothing Then Return
         If AutoSizing Then
-            Dim widest As String = Format_LineNr(LineCount(), LineCount())
+            Dim count As Integer = LineCount()
+            Dim widest As String = Format_LineNr(count, count)
             Width = TextRenderer.MeasureText(widest, Font).Width + Padding.Horizontal + LineNrs_Offset.Width + 4
         End If
         Invalidate()
