@@ -73,18 +73,19 @@ Public Class CloseTests
     End Sub
 
     <Fact>
-    Sub Duplicate_CopiesThePageIntoANewOne()
-        RunNotepad(Sub(main)
-                       Editor(main).Text = "plain bold"
-                       Editor(main).Select(6, 4)
-                       Click(main.btn_gras)
-                       main.Item_Duplicate.PerformClick()
-                       Assert.Equal(3, main.Ribbon_Tab.TabCount)
-                       Assert.Equal(2, main.Ribbon_Tab.SelectedIndex)
-                       Assert.Equal("plain bold", Editor(main).Text.TrimEnd())
-                       Editor(main).Select(6, 4)
-                       Assert.True(Editor(main).SelectionFont.Bold)
-                   End Sub)
+    Sub Duplicate_CopiesAnRtfPageIntoANewOne()
+        Dim rtf As String = Path.Combine(NewFolder(), "doc.rtf")
+        File.WriteAllText(rtf, "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs24 Plain and {\b bold words} here.\par Second para.\par}")
+        RunNotepad({rtf}, Sub(main)
+                              main.Item_Duplicate.PerformClick()
+                              Assert.Equal(3, main.Ribbon_Tab.TabCount)
+                              Assert.Equal(2, main.Ribbon_Tab.SelectedIndex)
+                              Assert.Equal("Plain and bold words here." & vbLf & "Second para.", Editor(main).Text.TrimEnd())
+                              Editor(main).Select(10, 10)
+                              Assert.True(Editor(main).SelectionFont.Bold)
+                              Editor(main).Select(0, 5)
+                              Assert.False(Editor(main).SelectionFont.Bold)
+                          End Sub)
     End Sub
 
 End Class

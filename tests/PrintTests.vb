@@ -50,6 +50,33 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Sub Preview_ShowsTheFirstLineInsideTheMargins()
+        Dim first As String = "The first line, much longer than any of the lines after it"
+        RunNotepad(Sub(main)
+                       Editor(main).Text = first & vbLf & String.Join(vbLf, Enumerable.Range(2, 149).Select(Function(i) "line" & i))
+                       Dim preview As New PreviewPrintController
+                       main.PrintDocument1.PrintController = preview
+                       main.PrintDocument1.Print()
+                       Dim page As Bitmap = preview.GetPreviewPageInfo()(0).Image
+                       Dim inked = Function(x As Integer, y As Integer) page.GetPixel(x, y).GetBrightness() < 0.5
+                       Dim columns = Enumerable.Range(0, page.Width).Where(Function(x) Enumerable.Range(0, page.Height).Any(Function(y) inked(x, y))).ToList()
+                       Dim rows = Enumerable.Range(0, page.Height).Where(Function(y) columns.Any(Function(x) inked(x, y))).ToList()
+                       ' The margins (in hundredths of an inch) where the preview's graphics places them: at its
+                       ' resolution, which Mono sets at 96 dots an inch on a page of 100 pixels an inch.
+                       Dim settings As PageSettings = main.PrintDocument1.DefaultPageSettings
+                       Dim inch As Single
+                       Using g As Graphics = Graphics.FromImage(page)
+                           inch = g.DpiX / 100
+                       End Using
+                       Assert.InRange(columns.First(), settings.Margins.Left * inch, settings.Margins.Left * inch + 3)
+                       Assert.InRange(rows.First(), settings.Margins.Top * inch, settings.Margins.Top * inch + 5)
+                       Assert.InRange(rows.Last(), settings.Margins.Top * inch, (settings.Bounds.Height - settings.Margins.Bottom) * inch)
+                       ' Only the first line is this wide: it is shown whole.
+                       Assert.True(columns.Last() - columns.First() > TextRenderer.MeasureText(first, Editor(main).Font).Width * 0.9)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Sub PageSetupAndPreview_ShowTheirDialogs()
         RunNotepad(Sub(main)
                        main.Ribbon_Options.SelectedTab = main.TabPage3
