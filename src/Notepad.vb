@@ -152,11 +152,11 @@ Public Class Notepad
                     Try
 
                         'Lire le nom du fichier
-                        Dim Utf7 As New System.Text.UTF7Encoding
+                        Dim Utf8 As New System.Text.UTF8Encoding
                         Dim Detect As Boolean = True
                         ' With detection on, a byte-order mark decides the encoding. A file
-                        ' without one is decoded as UTF-7.
-                        Dim Read As New FileIO.TextFieldParser(Fichieropen, Utf7, Detect)
+                        ' without one is decoded as UTF-8, the encoding save() writes.
+                        Dim Read As New FileIO.TextFieldParser(Fichieropen, Utf8, Detect)
 
                         Using Read
 
@@ -168,9 +168,8 @@ Public Class Notepad
                             Dim Info As New System.IO.FileInfo(Fichieropen)
 
                             'Ecriture du contenu
-                            Select Case Info.Extension
-                                ' Extension matching is case sensitive under the default binary
-                                ' comparison, so ".TXT" matches no case. The content is then not
+                            Select Case LCase(Info.Extension)
+                                ' Another extension matches no case. The content is then not
                                 ' loaded, but the tab is still renamed below.
                                 Case ".txt", ".htm", ".html", ".xhtml"
                                     RTB.text = Fichierread
@@ -181,6 +180,7 @@ Public Class Notepad
                                     Writeonfile.Close()
                                     Read.Close()
                             End Select
+                            Writeonfile.Close()
                         End Using
                     Catch ex As Exception
                         MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
@@ -222,9 +222,10 @@ Public Class Notepad
                         Dim Info As New System.IO.FileInfo(Chemin)
 
                         'Reglage pour ecrire correctement selon l'extension du fichier
-                        Select Case Info.Extension
-                            ' Plain text is written for these types, so formatting is lost. Only
-                            ' ".rtf" keeps it. WriteLine adds a trailing line break to the file.
+                        Select Case LCase(Info.Extension)
+                            ' Plain text is written for these types and any other, so formatting
+                            ' is lost. Only ".rtf" keeps it. WriteLine adds a trailing line break
+                            ' to the file.
                             Case ".txt", ".htm", ".html", ".xhtml"
                                 With Writeonfile
                                     .WriteLine(Texte)
@@ -233,6 +234,11 @@ Public Class Notepad
                             Case ".rtf"
                                 With Writeonfile
                                     .WriteLine(Rtftexte)
+                                    .Close()
+                                End With
+                            Case Else
+                                With Writeonfile
+                                    .WriteLine(Texte)
                                     .Close()
                                 End With
                         End Select
@@ -289,9 +295,8 @@ Public Class Notepad
                                 SaveFileDialog1.DefaultExt = "txt"
                                 SaveFileDialog1.FileName = Ribbon_Tab.SelectedTab.Text
 
-                                ' The page is removed after this block whatever happens here: if
-                                ' the save dialog is cancelled or the write fails, the tab still
-                                ' closes.
+                                ' If the save dialog is cancelled or the write fails, the page
+                                ' stays open.
                                 If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     Dim Texte As String = RTB.Text
                                     Dim Rtftexte As String = RTB.Rtf
@@ -303,7 +308,7 @@ Public Class Notepad
                                     Dim Info As New System.IO.FileInfo(Chemin)
 
                                     'Ecriture sauvegardee
-                                    Select Case Info.Extension
+                                    Select Case LCase(Info.Extension)
                                         Case ".txt", ".htm", ".html", ".xhtml"
                                             With Writeonfile
                                                 .WriteLine(Texte)
@@ -314,14 +319,22 @@ Public Class Notepad
                                                 .WriteLine(Rtftexte)
                                                 .Close()
                                             End With
+                                        Case Else
+                                            With Writeonfile
+                                                .WriteLine(Texte)
+                                                .Close()
+                                            End With
                                     End Select
                                     'Renommage de l'onglet
                                     Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileNameWithoutExtension(Chemin)
+                                Else
+                                    Exit Sub
                                 End If
 
                                 'Exception si echec de sauvegarde
                             Catch ex As Exception
                                 MsgBox(ResM.GetString("strMsgboxError"), MsgBoxStyle.Critical)
+                                Exit Sub
                             End Try
                             'Suppression de l'onglet
                             tmp = Ribbon_Tab.SelectedIndex
@@ -335,6 +348,9 @@ Public Class Notepad
                     ElseIf RTB.Text = Nothing Then
                         tmp = Ribbon_Tab.SelectedIndex
                         Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
+                        If icount = 2 Then
+                            newtab()
+                        End If
                     End If
                 End If
             Next
@@ -352,9 +368,9 @@ Public Class Notepad
                 Try
 
                     'Lit le nom du fichier
-                    Dim Utf7 As New System.Text.UTF7Encoding
+                    Dim Utf8 As New System.Text.UTF8Encoding
                     Dim Detect As Boolean = True
-                    Dim Read As New FileIO.TextFieldParser(FName, Utf7, Detect)
+                    Dim Read As New FileIO.TextFieldParser(FName, Utf8, Detect)
 
                     Using Read
 
@@ -366,7 +382,7 @@ Public Class Notepad
                         Dim Info As New System.IO.FileInfo(FName)
 
                         'Ecriture du contenu
-                        Select Case Info.Extension
+                        Select Case LCase(Info.Extension)
                             Case ".txt", ".htm", ".html", ".xhtml"
                                 RTB.text = Fichierread
                                 Writeonfile.Close()
@@ -378,6 +394,7 @@ Public Class Notepad
                                 Read.Close()
 
                         End Select
+                        Writeonfile.Close()
                     End Using
                 Catch ex As Exception
                     MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
@@ -428,14 +445,15 @@ Public Class Notepad
         'Theme
         Select Case Theme
             ' "0" and "1" are the values written by btn_bleu_Click and btn_gris_Click. Any other
-            ' stored value, including the "2" from btn_default_Click, falls to the silver scheme.
-            Case 0
+            ' stored value, including the "2" from btn_default_Click or none at all, falls to the
+            ' silver scheme.
+            Case "0"
                 ' ColorScheme is set on the class, not on an instance. Both ribbons are
                 ' invalidated so they repaint in the new colours.
                 mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Blue
                 Ribbon_Options.Invalidate()
                 Ribbon_Tab.Invalidate()
-            Case 1
+            Case "1"
                 mRibbon.RibbonControl.ColorScheme = mRibbon.ColorScheme.Black
                 Ribbon_Options.Invalidate()
                 Ribbon_Tab.Invalidate()
@@ -633,9 +651,9 @@ Public Class Notepad
                     For Each RTB In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
                             Dim Writeonfile As New System.IO.StreamReader(fileName)
-                            Dim Utf7 As New System.Text.UTF7Encoding
+                            Dim Utf8 As New System.Text.UTF8Encoding
                             Dim Detect As Boolean = True
-                            Dim Read As New FileIO.TextFieldParser(fileName, Utf7, Detect)
+                            Dim Read As New FileIO.TextFieldParser(fileName, Utf8, Detect)
 
                             Using Read
                                 'Lire le document 
@@ -655,10 +673,10 @@ Public Class Notepad
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
                             Dim Writeonfile As New System.IO.StreamReader(fileName)
 
-                            Dim Utf7 As New System.Text.UTF7Encoding
+                            Dim Utf8 As New System.Text.UTF8Encoding
                             Dim Detect As Boolean = True
 
-                            Dim Read As New FileIO.TextFieldParser(fileName, Utf7, Detect)
+                            Dim Read As New FileIO.TextFieldParser(fileName, Utf8, Detect)
 
                             Using Read
                                 'Lire le document 
@@ -679,7 +697,15 @@ Public Class Notepad
                     Dim FileImage As String = fileName
 
                     'Creation d'une image à partir du fichier
-                    Dim Img As Drawing.Image = Image.FromFile(FileImage)
+                    ' Read from a copy of the bytes, so the file is not held. A picture that can't
+                    ' be decoded, such as a .tga, gives the file message.
+                    Dim Img As Drawing.Image
+                    Try
+                        Img = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(FileImage)))
+                    Catch ex As Exception
+                        MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
+                        Continue For
+                    End Try
 
                     'Ajout au presse papier
                     Clipboard.SetDataObject(Img)
@@ -858,9 +884,12 @@ Public Class Notepad
     Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedValueChanged
         For Each RTB In Ribbon_Tab.SelectedTab.Controls
             If TypeOf RTB Is RichTextBoxPrintCtrl Then
-                ' CInt rounds the size to a whole number using banker's rounding, so 8.25 becomes
-                ' 8 and 10.5 becomes 10.
-                RTB.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), CInt(RTB.SelectionFont.Size), CType(RTB.SelectionFont.Style, FontStyle))
+                ' A selection mixing fonts has no SelectionFont and makes the swallowed exception
+                ' skip the change, as the style buttons do.
+                Try
+                    RTB.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), RTB.SelectionFont.Size, CType(RTB.SelectionFont.Style, FontStyle))
+                Catch ex As Exception
+                End Try
             End If
         Next
     End Sub
@@ -869,7 +898,10 @@ Public Class Notepad
         For Each RTB In Ribbon_Tab.SelectedTab.Controls
             If TypeOf RTB Is RichTextBoxPrintCtrl Then
                 ' Items are whole numbers, so the parse always sees digits only.
-                RTB.SelectionFont = New Font(CType(RTB.SelectionFont.FontFamily, FontFamily), Single.Parse(ComboBox2.SelectedItem.ToString), CType(RTB.SelectionFont.Style, FontStyle))
+                Try
+                    RTB.SelectionFont = New Font(CType(RTB.SelectionFont.FontFamily, FontFamily), Single.Parse(ComboBox2.SelectedItem.ToString), CType(RTB.SelectionFont.Style, FontStyle))
+                Catch ex As Exception
+                End Try
             End If
         Next
     End Sub

@@ -38,8 +38,9 @@ Public Class frm_findandreplace
         For Each ctl In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctl) Is RichTextBoxPrintCtrl Then
                 ' +1 turns the 0-based SelectionStart into a 1-based InStr start, and +1 more
-                ' steps past the current match. A selection at 4 resumes the search at 0-based 5.
-                pos = ctl.SelectionStart + 2
+                ' steps past the current match. A selection at 4 resumes the search at 0-based 5,
+                ' and a caret with no selection searches from where it stands.
+                pos = ctl.SelectionStart + IIf(ctl.SelectionLength = 0, 1, 2)
                 Dim resourcemanager1 As New ResourceManager("Notepad.NotepadStrings", GetType(frm_findandreplace).Assembly)
                 Dim cas As CompareMethod = CompareMethod.Text
                 If chk_casse.Checked = True Then cas = CompareMethod.Binary
@@ -64,7 +65,9 @@ Public Class frm_findandreplace
                 If ctl.SelectedText.Length <> 0 Then
                     ctl.SelectedText = txt_remplace.Text
                 End If
-                pos = ctl.SelectionStart + 2
+                ' The caret now stands after the new text, or where it was, so the search resumes
+                ' there: +1 turns the 0-based SelectionStart into a 1-based InStr start.
+                pos = ctl.SelectionStart + 1
                 Dim resourcemanager1 As New ResourceManager("Notepad.NotepadStrings", GetType(frm_findandreplace).Assembly)
                 Dim cas As CompareMethod = CompareMethod.Text
                 If chk_casse.Checked = True Then cas = CompareMethod.Binary
@@ -84,12 +87,19 @@ Public Class frm_findandreplace
         For Each ctl In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctl) Is RichTextBoxPrintCtrl Then
                 Dim intPositionDebut, intLongueur As Integer
-                ' Assigning Rtf resets the selection, so it is saved here and restored afterwards.
+                ' Each replacement moves the selection, so it is saved here and restored afterwards.
                 intPositionDebut = ctl.SelectionStart
                 intLongueur = ctl.SelectionLength
-                ' Replace compares case-sensitively by default, whatever chk_casse says. Both
-                ' strings are trimmed first.
-                ctl.Rtf = Replace(ctl.Rtf, Trim(txt_recherche.Text), Trim(txt_remplace.Text))
+                ' Replaces in the text only, never in the rich-text markup, comparing as chk_casse
+                ' says. Both strings are trimmed first.
+                Dim cas As CompareMethod = CompareMethod.Text
+                If chk_casse.Checked = True Then cas = CompareMethod.Binary
+                Dim pos As Integer = InStr(1, ctl.Text, Trim(txt_recherche.Text), cas)
+                Do While pos > 0 And Trim(txt_recherche.Text) <> ""
+                    ctl.Select(pos - 1, Trim(txt_recherche.Text).Length)
+                    ctl.SelectedText = Trim(txt_remplace.Text)
+                    pos = InStr(pos + Trim(txt_remplace.Text).Length, ctl.Text, Trim(txt_recherche.Text), cas)
+                Loop
                 ctl.SelectionStart = intPositionDebut
                 ctl.SelectionLength = intLongueur
                 Notepad.Focus()
@@ -120,7 +130,7 @@ Public Class frm_findandreplace
         Dim pos As Integer
         For Each ctl In Notepad.Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctl) Is RichTextBoxPrintCtrl Then
-                pos = ctl.SelectionStart + 2
+                pos = ctl.SelectionStart + IIf(ctl.SelectionLength = 0, 1, 2)
                 Dim resourcemanager1 As New ResourceManager("Notepad.NotepadStrings", GetType(frm_findandreplace).Assembly)
                 Dim cas As CompareMethod = CompareMethod.Text
                 If chk_Case.Checked = True Then cas = CompareMethod.Binary

@@ -29,7 +29,7 @@ Public Class CloseTests
 
     <Fact>
     Sub Close_Save_WritesTheFileAndRemovesThePage()
-        Dim saved As String = Path.Combine(NewFolder(), "kept.txt")
+        Dim saved As String = Path.Combine(NewFolder(), "kept.TXT")
         RunNotepad(Sub(main)
                        CloseChangedPage(main, AddressOf main.Item_Close.PerformClick,
                                         Sub(dialog)
@@ -42,9 +42,16 @@ Public Class CloseTests
     End Sub
 
     <Fact>
-    Sub Close_DialogClosedByItsBox_KeepsThePage()
+    Sub Close_DialogClosedOrSaveCancelled_KeepsThePage()
         RunNotepad(Sub(main)
                        CloseChangedPage(main, AddressOf main.btn_suppronglet.PerformClick, Sub(dialog) dialog.Close())
+                       Assert.Equal(3, main.Ribbon_Tab.TabCount)
+                       Assert.Equal("changed", Editor(main).Text)
+                       WhenShown(Sub(dialog)
+                                     WhenShown(Sub(save) CType(save.CancelButton, Button).PerformClick())
+                                     CType(dialog, Notepad.frm_dialog).CommandLink3.PerformClick()
+                                 End Sub)
+                       main.btn_suppronglet.PerformClick()
                        Assert.Equal(3, main.Ribbon_Tab.TabCount)
                        Assert.Equal("changed", Editor(main).Text)
                    End Sub)
@@ -63,12 +70,13 @@ Public Class CloseTests
     End Sub
 
     <Fact>
-    Sub CloseAll_ClosesEveryPage()
+    Sub CloseAll_LeavesOneNewPage()
         RunNotepad(Sub(main)
                        main.Item_New.PerformClick()
                        main.Item_New.PerformClick()
                        main.Item_CloseAll.PerformClick()
-                       Assert.Equal(1, main.Ribbon_Tab.TabCount)
+                       Assert.Equal(2, main.Ribbon_Tab.TabCount)
+                       Assert.Equal("", Editor(main).Text)
                    End Sub)
     End Sub
 

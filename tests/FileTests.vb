@@ -22,7 +22,7 @@ Public Class FileTests
     <Fact>
     Sub Open_TextAndRichTextIntoNewPages()
         Dim folder As String = NewFolder()
-        File.WriteAllText(Path.Combine(folder, "notes.txt"), "some notes")
+        File.WriteAllText(Path.Combine(folder, "notes.txt"), "some notes, 1+1 café")
         File.WriteAllText(Path.Combine(folder, "letter.rtf"), BoldRtf)
         RunNotepad(Sub(main)
                        main.Ribbon_Options.SelectedTab = main.TabPage2
@@ -30,7 +30,7 @@ Public Class FileTests
                        main.btn_ouvrir.PerformClick()
                        Assert.Equal(3, main.Ribbon_Tab.TabCount)
                        Assert.Equal("notes", main.Ribbon_Tab.SelectedTab.Text)
-                       Assert.Equal("some notes", Editor(main).Text)
+                       Assert.Equal("some notes, 1+1 café", Editor(main).Text)
                        ChooseFile(Path.Combine(folder, "letter.rtf"))
                        main.Oshortcut.PerformClick()
                        Assert.Equal(4, main.Ribbon_Tab.TabCount)
@@ -55,6 +55,9 @@ Public Class FileTests
                        ChooseFile(Path.Combine(folder, "saved.rtf"))
                        main.Sshortcut.PerformClick()
                        Assert.StartsWith("{\rtf", File.ReadAllText(Path.Combine(folder, "saved.rtf")))
+                       ChooseFile(Path.Combine(folder, "saved.md"))
+                       main.btn_enregistrer.PerformClick()
+                       Assert.Equal("plain bold" & Environment.NewLine, File.ReadAllText(Path.Combine(folder, "saved.md")))
                    End Sub)
         RunNotepad({Path.Combine(folder, "saved.rtf")},
                    Sub(main)

@@ -54,6 +54,10 @@ Public Class FindTests
                        Assert.Equal(16, rtb.SelectionStart)
                        find.btn_ttremplacer.PerformClick()
                        Assert.Equal("dog and dog and dog", rtb.Text.TrimEnd())
+                       rtb.Text = "par and Par"
+                       find.txt_recherche.Text = "par"
+                       find.btn_ttremplacer.PerformClick()
+                       Assert.Equal("dog and dog", rtb.Text.TrimEnd())
                    End Sub)
     End Sub
 
