@@ -94,11 +94,13 @@ Public Class frm_findandreplace
                 ' says. Both strings are trimmed first.
                 Dim cas As CompareMethod = CompareMethod.Text
                 If chk_casse.Checked = True Then cas = CompareMethod.Binary
-                Dim pos As Integer = InStr(1, ctl.Text, Trim(txt_recherche.Text), cas)
-                Do While pos > 0 And Trim(txt_recherche.Text) <> ""
-                    ctl.Select(pos - 1, Trim(txt_recherche.Text).Length)
-                    ctl.SelectedText = Trim(txt_remplace.Text)
-                    pos = InStr(pos + Trim(txt_remplace.Text).Length, ctl.Text, Trim(txt_recherche.Text), cas)
+                Dim recherche As String = Trim(txt_recherche.Text)
+                Dim remplace As String = Trim(txt_remplace.Text)
+                Dim pos As Integer = InStr(1, ctl.Text, recherche, cas)
+                Do While pos > 0 And recherche <> ""
+                    ctl.Select(pos - 1, recherche.Length)
+                    ctl.SelectedText = remplace
+                    pos = InStr(pos + remplace.Length, ctl.Text, recherche, cas)
                 Loop
                 ctl.SelectionStart = intPositionDebut
                 ctl.SelectionLength = intLongueur
