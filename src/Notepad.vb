@@ -29,10 +29,8 @@ Public Class Notepad
 
         'Creation d'un onglet
         Dim Ongletadd As New mRibbon.RibbonTab
-        Dim tp As TabPage = Ongletadd
-        tp.Text = ResM.GetString("strNew") & Space(1) & nbOnglet
-        tp.AllowDrop = True
-        tp = Nothing
+        Ongletadd.Text = ResM.GetString("strNew") & Space(1) & nbOnglet
+        Ongletadd.AllowDrop = True
 
         'Ajout de l'onglet
         Ribbon_Tab.Controls.Add(Ongletadd)
@@ -152,11 +150,9 @@ Public Class Notepad
                     Try
 
                         'Lire le nom du fichier
-                        Dim Utf8 As New System.Text.UTF8Encoding
-                        Dim Detect As Boolean = True
                         ' With detection on, a byte-order mark decides the encoding. A file
                         ' without one is decoded as UTF-8, the encoding save() writes.
-                        Dim Read As New FileIO.TextFieldParser(Fichieropen, Utf8, Detect)
+                        Dim Read As New FileIO.TextFieldParser(Fichieropen, New System.Text.UTF8Encoding, True)
 
                         Using Read
 
@@ -368,9 +364,7 @@ Public Class Notepad
                 Try
 
                     'Lit le nom du fichier
-                    Dim Utf8 As New System.Text.UTF8Encoding
-                    Dim Detect As Boolean = True
-                    Dim Read As New FileIO.TextFieldParser(FName, Utf8, Detect)
+                    Dim Read As New FileIO.TextFieldParser(FName, New System.Text.UTF8Encoding, True)
 
                     Using Read
 
@@ -651,9 +645,7 @@ Public Class Notepad
                     For Each RTB In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
                             Dim Writeonfile As New System.IO.StreamReader(fileName)
-                            Dim Utf8 As New System.Text.UTF8Encoding
-                            Dim Detect As Boolean = True
-                            Dim Read As New FileIO.TextFieldParser(fileName, Utf8, Detect)
+                            Dim Read As New FileIO.TextFieldParser(fileName, New System.Text.UTF8Encoding, True)
 
                             Using Read
                                 'Lire le document 
@@ -673,10 +665,7 @@ Public Class Notepad
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
                             Dim Writeonfile As New System.IO.StreamReader(fileName)
 
-                            Dim Utf8 As New System.Text.UTF8Encoding
-                            Dim Detect As Boolean = True
-
-                            Dim Read As New FileIO.TextFieldParser(fileName, Utf8, Detect)
+                            Dim Read As New FileIO.TextFieldParser(fileName, New System.Text.UTF8Encoding, True)
 
                             Using Read
                                 'Lire le document 
@@ -694,14 +683,12 @@ Public Class Notepad
                 ' message.
                 Case ".jpg", ".JPG", ".jpeg", ".JPEG", ".png", ".tiff", ".tga", ".gif", ".jhf", ".bmp", ".tif"
                     'Charge le fichier dans le presse papier
-                    Dim FileImage As String = fileName
-
                     'Creation d'une image à partir du fichier
                     ' Read from a copy of the bytes, so the file is not held. A picture that can't
                     ' be decoded, such as a .tga, gives the file message.
                     Dim Img As Drawing.Image
                     Try
-                        Img = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(FileImage)))
+                        Img = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(fileName)))
                     Catch ex As Exception
                         MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
                         Continue For
