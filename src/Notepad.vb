@@ -10,9 +10,9 @@ Public Class Notepad
     'Initialisation de la fenetre
     Private nbOnglet As Integer = 0
     ''' <summary>
-    ''' Index of the page being closed, written by CloseTab and read by tabremoved_Click.
+    ''' Index of the page being closed, written by CloseTab and read by Ribbon_Tab_ControlRemoved.
     ''' </summary>
-    Private tmp As Integer
+    Private closedIndex As Integer
     ''' <summary>
     ''' Character offset of the next character to print. It carries over from one PrintPage call to
     ''' the next.
@@ -160,7 +160,7 @@ Public Class Notepad
                             Dim Fichierread As String = Read.ReadToEnd
 
                             ' Ouvrir le fichier
-                            Dim Writeonfile As New System.IO.StreamReader(Fichieropen)
+                            Dim Openfile As New System.IO.StreamReader(Fichieropen)
                             Dim Info As New System.IO.FileInfo(Fichieropen)
 
                             'Ecriture du contenu
@@ -169,14 +169,14 @@ Public Class Notepad
                                 ' loaded, but the tab is still renamed below.
                                 Case ".txt", ".htm", ".html", ".xhtml"
                                     RTB.text = Fichierread
-                                    Writeonfile.Close()
+                                    Openfile.Close()
                                     Read.Close()
                                 Case ".rtf"
                                     RTB.rtf = Fichierread
-                                    Writeonfile.Close()
+                                    Openfile.Close()
                                     Read.Close()
                             End Select
-                            Writeonfile.Close()
+                            Openfile.Close()
                         End Using
                     Catch ex As Exception
                         MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
@@ -274,9 +274,9 @@ Public Class Notepad
 
                         'Si on ne sauvegarde pas
                         If frm_dialog.DialogResult = Windows.Forms.DialogResult.Ignore Then
-                            ' Must be set before RemoveAt, because tabremoved_Click runs during
-                            ' the removal and reads tmp to choose the next selection.
-                            tmp = Ribbon_Tab.SelectedIndex
+                            ' Must be set before RemoveAt, because Ribbon_Tab_ControlRemoved runs
+                            ' during the removal and reads closedIndex to choose the next selection.
+                            closedIndex = Ribbon_Tab.SelectedIndex
                             Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
                             If icount = 2 Then
                                 newtab()
@@ -333,7 +333,7 @@ Public Class Notepad
                                 Exit Sub
                             End Try
                             'Suppression de l'onglet
-                            tmp = Ribbon_Tab.SelectedIndex
+                            closedIndex = Ribbon_Tab.SelectedIndex
                             Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
 
                             '=>Création d'un nouvel onglet si un seul onglet était ouvert
@@ -342,7 +342,7 @@ Public Class Notepad
                             End If
                         End If
                     ElseIf RTB.Text = Nothing Then
-                        tmp = Ribbon_Tab.SelectedIndex
+                        closedIndex = Ribbon_Tab.SelectedIndex
                         Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
                         If icount = 2 Then
                             newtab()
@@ -372,23 +372,23 @@ Public Class Notepad
                         Dim Fichierread As String = Read.ReadToEnd
 
                         ' Ouvrir le fichier
-                        Dim Writeonfile As New System.IO.StreamReader(FName)
+                        Dim Openfile As New System.IO.StreamReader(FName)
                         Dim Info As New System.IO.FileInfo(FName)
 
                         'Ecriture du contenu
                         Select Case LCase(Info.Extension)
                             Case ".txt", ".htm", ".html", ".xhtml"
                                 RTB.text = Fichierread
-                                Writeonfile.Close()
+                                Openfile.Close()
                                 Read.Close()
 
                             Case ".rtf"
                                 RTB.rtf = Fichierread
-                                Writeonfile.Close()
+                                Openfile.Close()
                                 Read.Close()
 
                         End Select
-                        Writeonfile.Close()
+                        Openfile.Close()
                     End Using
                 Catch ex As Exception
                     MsgBox(ResM.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
@@ -409,9 +409,9 @@ Public Class Notepad
             If TypeOf RTB Is RichTextBoxPrintCtrl Then
                 ' Lists every installed family. DisplayMember "Name" makes the box show the family
                 ' name and not the object text.
-                For Each Font As FontFamily In Drawing.FontFamily.Families
+                For Each Family As FontFamily In Drawing.FontFamily.Families
                     ComboBox1.DisplayMember = "Name"
-                    ComboBox1.Items.Add(Font)
+                    ComboBox1.Items.Add(Family)
                 Next
 
                 'Ajout des tailles pour les caracteres
@@ -420,15 +420,15 @@ Public Class Notepad
                 Next
 
                 'Texte font type
-                Dim selectionfontindex, size As Integer
+                Dim selectionfontindex, sizeindex As Integer
                 ' Setting SelectedIndex raises SelectedValueChanged, which writes the font back to
                 ' the editor.
                 selectionfontindex = ComboBox1.FindStringExact(RTB.SelectionFont.Name)
                 ComboBox1.SelectedIndex = selectionfontindex
 
                 'Texte font size
-                size = ComboBox2.FindStringExact(RTB.SelectionFont.Size)
-                ComboBox2.SelectedIndex = size
+                sizeindex = ComboBox2.FindStringExact(RTB.SelectionFont.Size)
+                ComboBox2.SelectedIndex = sizeindex
 
             End If
         Next
@@ -470,47 +470,47 @@ Public Class Notepad
     End Sub
 
     'Compte le nombre d'onglets
-    Private Sub tabremoved_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
+    Private Sub Ribbon_Tab_ControlRemoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
 
         Dim ResM As New ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
-        ' Subtracts 2 where tabadded_Click subtracts 1. One is for the fixed nbonglets page at
-        ' index 0. The other is for the page being removed, which the tab count still includes
-        ' while this event runs. Closing one of two documents gives TabCount 3, so the label shows
-        ' 1.
-        Dim ikount As Integer = Ribbon_Tab.TabCount - 2
+        ' Subtracts 2 where Ribbon_Tab_ControlAdded subtracts 1. One is for the fixed nbonglets
+        ' page at index 0. The other is for the page being removed, which the tab count still
+        ' includes while this event runs. Closing one of two documents gives TabCount 3, so the
+        ' label shows 1.
+        Dim icount As Integer = Ribbon_Tab.TabCount - 2
 
-        If ikount = 1 Then
-            nbonglets.Text = ikount & Space(1) & ResM.GetString("strTabOpened")
-        ElseIf ikount > 1 Then
-            nbonglets.Text = ikount & Space(1) & ResM.GetString("strTabsOpened")
+        If icount = 1 Then
+            nbonglets.Text = icount & Space(1) & ResM.GetString("strTabOpened")
+        ElseIf icount > 1 Then
+            nbonglets.Text = icount & Space(1) & ResM.GetString("strTabsOpened")
         End If
 
-        ' tmp holds the index of the page just removed. Selecting tmp - 1 moves to its left
-        ' neighbour. The guard never selects index 0, which is the nbonglets page and not a
-        ' document.
-        If tmp > 1 Then
-            Ribbon_Tab.SelectTab(tmp - 1)
+        ' closedIndex holds the index of the page just removed. Selecting closedIndex - 1 moves to
+        ' its left neighbour. The guard never selects index 0, which is the nbonglets page and not
+        ' a document.
+        If closedIndex > 1 Then
+            Ribbon_Tab.SelectTab(closedIndex - 1)
         End If
 
     End Sub
 
-    Private Sub tabadded_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlAdded
+    Private Sub Ribbon_Tab_ControlAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlAdded
 
         Dim ResM As New ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
-        Dim ikount As Integer = Ribbon_Tab.TabCount - 1
+        Dim icount As Integer = Ribbon_Tab.TabCount - 1
 
-        If ikount = 1 Then
-            nbonglets.Text = ikount & Space(1) & ResM.GetString("strTabOpened")
-        ElseIf ikount > 1 Then
-            nbonglets.Text = ikount & Space(1) & ResM.GetString("strTabsOpened")
+        If icount = 1 Then
+            nbonglets.Text = icount & Space(1) & ResM.GetString("strTabOpened")
+        ElseIf icount > 1 Then
+            nbonglets.Text = icount & Space(1) & ResM.GetString("strTabsOpened")
         End If
 
         ' The new page is always last, so this selects it. open() and Item_Duplicate_Click call
         ' newtab() and then read Ribbon_Tab.SelectedTab, so they depend on this selection to reach
         ' the new page.
-        Ribbon_Tab.SelectTab(ikount)
+        Ribbon_Tab.SelectTab(icount)
         ' Increments after every added page, so the next newtab() title gets a different number.
         ' Pages are never renumbered when one closes.
         nbOnglet = nbOnglet + 1
@@ -644,7 +644,7 @@ Public Class Notepad
                     Ribbon_Tab.SelectedTab.Text = IO.Path.GetFileName(fileName)
                     For Each RTB In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
-                            Dim Writeonfile As New System.IO.StreamReader(fileName)
+                            Dim Openfile As New System.IO.StreamReader(fileName)
                             Dim Read As New FileIO.TextFieldParser(fileName, New System.Text.UTF8Encoding, True)
 
                             Using Read
@@ -652,7 +652,7 @@ Public Class Notepad
                                 Dim Fichierread As String = Read.ReadToEnd
                                 RTB.Text = Fichierread
                                 'Ferme le fichier
-                                Writeonfile.Close()
+                                Openfile.Close()
                                 Read.Close()
                             End Using
                         End If
@@ -663,7 +663,7 @@ Public Class Notepad
                     Ribbon_Tab.SelectedTab.Text = IO.Path.GetFileName(fileName)
                     For Each RTB In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf RTB Is RichTextBoxPrintCtrl Then
-                            Dim Writeonfile As New System.IO.StreamReader(fileName)
+                            Dim Openfile As New System.IO.StreamReader(fileName)
 
                             Dim Read As New FileIO.TextFieldParser(fileName, New System.Text.UTF8Encoding, True)
 
@@ -673,7 +673,7 @@ Public Class Notepad
 
                                 RTB.rtf = Fichierread
                                 'Ferme le fichier
-                                Writeonfile.Close()
+                                Openfile.Close()
                                 Read.Close()
                             End Using
                         End If
