@@ -19,7 +19,7 @@ Public Class frm_findandreplace
                 ' returns the start position, so it selects nothing rather than reporting a miss.
                 pos = InStr(1, ctl.text, txt_recherche.Text, cas)
                 If pos = 0 Then
-                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text.ToString & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' Stops at the first rich text box without a match, so later controls on the
                     ' tab are not searched.
                     Exit Sub
@@ -46,7 +46,7 @@ Public Class frm_findandreplace
                 If chk_casse.Checked = True Then cas = CompareMethod.Binary
                 pos = InStr(pos, ctl.text, txt_recherche.Text, cas)
                 If pos = 0 Then
-                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text.ToString & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 ctl.Select((pos - 1), txt_recherche.Text.Length)
@@ -73,7 +73,7 @@ Public Class frm_findandreplace
                 If chk_casse.Checked = True Then cas = CompareMethod.Binary
                 pos = InStr(pos, ctl.text, txt_recherche.Text, cas)
                 If pos = 0 Then
-                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text.ToString & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(resourcemanager1.GetString("str") & txt_recherche.Text & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 ctl.Select((pos - 1), txt_recherche.Text.Length)
@@ -118,7 +118,7 @@ Public Class frm_findandreplace
                 If chk_Case.Checked = True Then cas = CompareMethod.Binary
                 pos = InStr(1, ctl.text, txt_Find.Text, cas)
                 If pos = 0 Then
-                    MessageBox.Show(resourcemanager1.GetString("str") & txt_Find.Text.ToString & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(resourcemanager1.GetString("str") & txt_Find.Text & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 ctl.Select((pos - 1), txt_Find.Text.Length)
@@ -138,7 +138,7 @@ Public Class frm_findandreplace
                 If chk_Case.Checked = True Then cas = CompareMethod.Binary
                 pos = InStr(pos, ctl.text, txt_Find.Text, cas)
                 If pos = 0 Then
-                    MessageBox.Show(resourcemanager1.GetString("str") & txt_Find.Text.ToString & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(resourcemanager1.GetString("str") & txt_Find.Text & resourcemanager1.GetString("strNotFound"), resourcemanager1.GetString("strNoMatches"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
                 ctl.Select((pos - 1), txt_Find.Text.Length)
