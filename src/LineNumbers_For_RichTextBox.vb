@@ -111,9 +111,9 @@ Public Class LineNumbers_For_RichTextBox
     End Function
 
     Private Function Format_LineNr(ByVal number As Integer, ByVal highest As Integer) As String
-        Dim hexFormat As String = If(LineNrs_AsHexadecimal, "X", "D")
-        If LineNrs_LeadingZeroes Then hexFormat &= highest.ToString(If(LineNrs_AsHexadecimal, "X", "D")).Length
-        Return number.ToString(hexFormat)
+        Dim numberFormat As String = If(LineNrs_AsHexadecimal, "X", "D")
+        If LineNrs_LeadingZeroes Then numberFormat &= highest.ToString(numberFormat).Length
+        Return number.ToString(numberFormat)
     End Function
 
     ''' <summary>
